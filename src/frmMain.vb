@@ -46,6 +46,9 @@ Partial Public Class frmMain
             Exit Sub
         End If
         PrintDocument1.DocumentName = "カレンダー"
+        ' The preview leaves its own controller on the document under Mono, and printing with it
+        ' sends nothing to the printer.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
         PrintDocument1.Print()
     End Sub
 
@@ -340,25 +343,25 @@ Partial Public Class frmMain
                 WF = New Font("ＭＳＰゴシック", CInt(xx / 10))
 
                 If ckFuchiNasi.Checked Then
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), 0, _y - Int(_h / 18) - 1, e.PageBounds.Right, Int(_h / 18) - 1)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), 0, _y - _h \ 18 - 1, e.PageBounds.Right, _h \ 18 - 1)
 
-                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, _y - Int(_h / 18) - 1, _x + 1, e.PageBounds.Bottom)
-                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x + _w, _y - Int(_h / 18) - 1, mRight, e.PageBounds.Bottom)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, _y - _h \ 18 - 1, _x + 1, e.PageBounds.Bottom)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x + _w, _y - _h \ 18 - 1, mRight, e.PageBounds.Bottom)
                     e.Graphics.FillRectangle(New SolidBrush(Color.Black), 0, _y + _h, e.PageBounds.Right, mBottom + 1)
 
                 Else
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, _y - Int(_h / 18) - 1, _w, Int(_h / 18) - 1)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, _y - _h \ 18 - 1, _w, _h \ 18 - 1)
                 End If
             Else
                 SF = New Font("ＭＳＰゴシック", CInt(xx / 32))
                 WF = New Font("ＭＳＰゴシック", CInt(xx / 20))
                 If ckFuchiNasi.Checked Then
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, _y - Int(_h / 18) - 2, e.PageBounds.Right, Int(_h / 18))
-                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x, 0, _w, _y - Int(_h / 18) - 2)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, _y - _h \ 18 - 2, e.PageBounds.Right, _h \ 18)
+                    e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x, 0, _w, _y - _h \ 18 - 2)
                     e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x + _w, 0, e.PageBounds.Right - _w - w, e.PageBounds.Bottom)
                     e.Graphics.FillRectangle(New SolidBrush(Color.Black), _x, _y + _h, _w, _y)
                 Else
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, mTop, _w, Int(_h / 18))
+                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(8).touka, CB(8).red, CB(8).green, CB(8).blue)), _x, mTop, _w, _h \ 18)
                 End If
             End If
             Dim ys As String
@@ -373,14 +376,14 @@ Partial Public Class frmMain
             For i = 1 To 3
                 For k = 1 To 4
                     j = j + 1
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(6).touka, CB(6).red, CB(6).green, CB(6).blue)), _x + mw * (k - 1) + 1, _y + xx * (i - 1), mw - 2, Int(xx / 7))
+                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(CB(6).touka, CB(6).red, CB(6).green, CB(6).blue)), _x + mw * (k - 1) + 1, _y + xx * (i - 1), mw - 2, xx \ 7)
                     x = _x + mw * (k - 1) + (mw - e.Graphics.MeasureString(MN(j), SF).Width) / 2 + 1
                     y = _y + xx * (i - 1) + (Int(xx / 7) - SF.Height) / 2
                     e.Graphics.DrawString(MN(j), SF, New SolidBrush(Color.FromArgb(CB(7).touka, CB(7).red, CB(7).green, CB(7).blue)), x, y)
                     For m = 0 To 31
                         ' The month's first day is rebuilt from text, with the same culture
                         ' dependence as the year parse.
-                        YMD2 = DateAdd(DateInterval.Day, m, CStr(YMD.Year) & "/" & CStr(j) & "/01")
+                        YMD2 = DateAdd(DateInterval.Day, m, CDate(CStr(YMD.Year) & "/" & CStr(j) & "/01"))
                         If YMD2.Month <> j Then
                             Exit For
                         End If
@@ -428,10 +431,10 @@ Partial Public Class frmMain
             MessageBox.Show(msgstr, MyAppName)
             Exit Sub
         End Try
-        ' picOrg uses AutoSize, so after the image is assigned its Size equals the image's pixel
-        ' size. These two values drive every aspect-ratio calculation here and in printing.
-        OrgWidth = picOrg.Size.Width
-        OrgHeight = picOrg.Size.Height
+        ' The image's own pixel size, not picOrg's: picOrg is never shown, so its AutoSize is not
+        ' applied. These two values drive every aspect-ratio calculation here and in printing.
+        OrgWidth = picOrg.Image.Width
+        OrgHeight = picOrg.Image.Height
 
         picView.Visible = False
 
@@ -569,23 +572,22 @@ Partial Public Class frmMain
         st_autumn = 0
 
         If year >= 1851 And year <= 1899 Then
-            st_spring = 19.8277 + 0.242194 * (year - 1980) - Int((year - 1983) / 4)
-            st_autumn = 22.2588 + 0.242194 * (year - 1980) - Int((year - 1983) / 4)
+            st_spring = Int(19.8277 + 0.242194 * (year - 1980) - Int((year - 1983) / 4))
+            st_autumn = Int(22.2588 + 0.242194 * (year - 1980) - Int((year - 1983) / 4))
 
         ElseIf year >= 1900 And year <= 1979 Then
-            st_spring = 20.8357 + 0.242194 * (year - 1980) - Int((year - 1983) / 4)
-            st_autumn = 23.2588 + 0.242194 * (year - 1980) - Int((year - 1983) / 4)
+            st_spring = Int(20.8357 + 0.242194 * (year - 1980) - Int((year - 1983) / 4))
+            st_autumn = Int(23.2588 + 0.242194 * (year - 1980) - Int((year - 1983) / 4))
 
         ElseIf year >= 1980 And year <= 2099 Then
-            ' The Double result is assigned to an Integer, so it is rounded to the nearest whole
-            ' day, not truncated. For 2024: 20.8431 + 0.242194 * 44 - Int(44 / 4) = 20.4996, which
-            ' becomes March 20.
-            st_spring = 20.8431 + 0.242194 * (year - 1980) - Int((year - 1980) / 4)
-            st_autumn = 23.2488 + 0.242194 * (year - 1980) - Int((year - 1980) / 4)
+            ' The day is the whole part of the result. For 2030: 20.8431 + 0.242194 * 50 - Int(50 /
+            ' 4) = 20.9528, which becomes March 20.
+            st_spring = Int(20.8431 + 0.242194 * (year - 1980) - Int((year - 1980) / 4))
+            st_autumn = Int(23.2488 + 0.242194 * (year - 1980) - Int((year - 1980) / 4))
 
         ElseIf year >= 2100 And year <= 2150 Then
-            st_spring = 21.851 + 0.242194 * (year - 1980) - Int((year - 1980) / 4)
-            st_autumn = 24.2488 + 0.242194 * (year - 1980) - Int((year - 1980) / 4)
+            st_spring = Int(21.851 + 0.242194 * (year - 1980) - Int((year - 1980) / 4))
+            st_autumn = Int(24.2488 + 0.242194 * (year - 1980) - Int((year - 1980) / 4))
         End If
 
         ' Outside 1851–2150 both values stay 0, and no equinox entry is written for that year.
@@ -604,9 +606,9 @@ Partial Public Class frmMain
         ' day's y here always matches the ruled rows there. Changing one without the other shifts
         ' the numbers out of their cells.
         da.y = Int((YMD.Day - xd) / 7) + 1
-        ' wdc is Int(Day / 7) + 1, so days 1–6 give 1, days 7–13 give 2, and so on. It is only
-        ' used as the middle index into HolidayB.
-        da.wdc = Int(YMD.Day / 7) + 1
+        ' wdc is Int((Day - 1) / 7) + 1, so days 1–7 give 1, days 8–14 give 2, and so on. It is
+        ' only used as the middle index into HolidayB.
+        da.wdc = Int((YMD.Day - 1) / 7) + 1
 
         Select Case da.x
             Case 0
