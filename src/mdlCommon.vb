@@ -57,8 +57,8 @@ Public Sub ReadConfig()
         Next iDay
     Next iMonth
 
-    ' The empty Catch means a missing file or any unreadable line silently stops loading, and
-    ' entries read before it are kept.
+    ' The Catch only closes the file, so a missing file or any unreadable line silently stops
+    ' loading, and entries read before it are kept.
     Try
         iPrKBN = FreeFile()
         FileOpen(iPrKBN, Application.StartupPath & "\pc.ini", OpenMode.Input)
@@ -102,6 +102,7 @@ Public Sub ReadConfig()
         Loop
         FileClose(iPrKBN)
     Catch excpt As Exception
+        FileClose(iPrKBN)
     End Try
 
 End Sub
@@ -146,6 +147,7 @@ Public Sub ReadMyData()
         Loop
         FileClose(iPrKBN)
     Catch excpt As Exception
+        FileClose(iPrKBN)
     End Try
 
 End Sub
