@@ -590,9 +590,11 @@ Partial Public Class frmMain
             st_autumn = Int(24.2488 + 0.242194 * (year - 1980) - Int((year - 1980) / 4))
         End If
 
-        ' Outside 1851–2150 both values stay 0, and no equinox entry is written for that year.
-        If st_spring <> 0 Then HolidayA(3, st_spring) = "春分の日"
-        If st_autumn <> 0 Then HolidayA(9, st_autumn) = "秋分の日"
+        ' Outside 1851–2150 both values stay 0, and no day of that year is an equinox. The equinox
+        ' is not written into HolidayA, so a page of another year does not keep this year's days.
+        Dim holidayName As String = HolidayA(YMD.Month, YMD.Day)
+        If YMD.Month = 3 And YMD.Day = st_spring Then holidayName = "春分の日"
+        If YMD.Month = 9 And YMD.Day = st_autumn Then holidayName = "秋分の日"
 
 
         Dim xd As Integer
@@ -619,9 +621,9 @@ Partial Public Class frmMain
                 da.br = New System.Drawing.SolidBrush(Color.FromArgb(CB(5).touka, CB(5).red, CB(5).green, CB(5).blue))
         End Select
 
-        If HolidayA(YMD.Month, YMD.Day) <> "" Then
+        If holidayName <> "" Then
             da.br = New System.Drawing.SolidBrush(Color.FromArgb(CB(3).touka, CB(3).red, CB(3).green, CB(3).blue))
-            If ckHoliday.Checked Then da.holiday = HolidayA(YMD.Month, YMD.Day)
+            If ckHoliday.Checked Then da.holiday = holidayName
         End If
 
         ' A HolidayB name replaces a HolidayA name for the same day. Both set the same holiday

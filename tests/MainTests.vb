@@ -174,6 +174,10 @@ Public Class MainTests
         Assert.AreEqual("", Priv(day(#1/7/2030#), "holiday"))
         Assert.AreEqual(CBColor(5), colour(day(#1/7/2030#)))
         Assert.AreEqual("春分の日", Priv(day(#3/20/2030#), "holiday"))
+        ' The equinox of 2030 is not kept for 2031, whose equinox is the 21st.
+        Assert.AreEqual("", Priv(day(#3/20/2031#), "holiday"))
+        Assert.AreEqual(CBColor(5), colour(day(#3/20/2031#)))
+        Assert.AreEqual("春分の日", Priv(day(#3/21/2031#), "holiday"))
         ' A memorial day takes its colour over a holiday; names only where they are printed.
         MemorialA(5, 5) = "誕生日"
         m.ckHoliday.Checked = False
