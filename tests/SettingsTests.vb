@@ -61,6 +61,7 @@ Public Class SettingsTests
         Assert.AreEqual({"frmColor"}, a.Seen)
         Dim lines As String() = File.ReadAllLines(Ini)
         Assert.That(lines, Has.Member("CB:1,200,12,34,56"))
+        Assert.AreEqual(11, lines.Count(Function(l) l.StartsWith("CB:")))
         Assert.AreEqual(before.Where(Function(l) Not l.StartsWith("CB:")), lines.Where(Function(l) Not l.StartsWith("CB:")))
         Assert.AreEqual(Color.FromArgb(200, 12, 34, 56), CBColor(1))
         CB(1) = New bRGB
@@ -133,5 +134,6 @@ Public Class SettingsTests
         y.Show()
         y.Button1.PerformClick()
         Assert.That(File.ReadAllLines(Ini), Has.Member("Margin:1,11,12,13,14"))
+        Assert.That(File.ReadAllLines(Ini), Has.No.Member("margin:1,11,12,13,14"))
     End Sub
 End Class
