@@ -24,16 +24,37 @@ Public Class frmColor
     End Sub
 
     Private Sub SaveIni()
-        Dim sLines(10) As String
+        Dim sLine As String
+        Dim sParam() As String
         Dim i As Integer
+
+        'ファイルコピー
+        FileCopy(Application.StartupPath & "\pc.ini", Application.StartupPath & "\pc.ini.bak")
+        Dim FNo1 As Integer = FreeFile()
+        FileOpen(FNo1, Application.StartupPath & "\pc.ini.bak", OpenMode.Input)
+        Dim tNo As Integer = FreeFile()
+        FileOpen(tNo, Application.StartupPath & "\pc.ini", OpenMode.Output)
+
+        ' Every line but the CB lines is kept; empty lines are dropped.
+        Do While Not EOF(FNo1)
+            sLine = LineInput(FNo1)
+            If sLine.Length > 0 Then
+                sParam = Split(sLine, ":")
+                If UCase(sParam(0)) <> "CB" Then
+                    PrintLine(tNo, sLine)
+                End If
+            End If
+        Loop
 
         ' CB is updated too, so the next preview uses the new colours, and ChangeCheck returns
         ' False afterwards. The lines read "CB:index,touka,red,green,blue".
         For i = 0 To 10
             CB(i) = wCB(i)
-            sLines(i) = "CB:" & i & "," & CB(i).touka & "," & CB(i).red & "," & CB(i).green & "," & CB(i).blue
+            PrintLine(tNo, "CB:" & i & "," & CB(i).touka & "," & CB(i).red & "," & CB(i).green & "," & CB(i).blue)
         Next
-        Call RewriteIni("CB", sLines)
+
+        FileClose(FNo1)
+        FileClose(tNo)
 
     End Sub
 

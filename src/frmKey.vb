@@ -24,8 +24,32 @@ Partial Public Class frmKey
     End Sub
     '--> (ADD) 2004/04/01
     Private Sub SaveIni()
-        ' Every KEY line, in any case, is dropped, so the file ends with exactly one KEY line.
-        Call RewriteIni("KEY", "KEY:" & MyKaijoKey)
+        ' The old file is copied first because the Output open below empties pc.ini; lines are
+        ' then read back from the .bak copy.
+        FileCopy(Application.StartupPath & "\pc.ini", Application.StartupPath & "\pc.ini.bak")
+        Dim hIniIn As Integer = FreeFile()
+        Call FileOpen(hIniIn, Application.StartupPath & "\pc.ini.bak", OpenMode.Input)
+        ' FreeFile is called only after the first FileOpen, otherwise it would return the same
+        ' number twice.
+        Dim hIniOut As Integer = FreeFile()
+        Call FileOpen(hIniOut, Application.StartupPath & "\pc.ini", OpenMode.Output)
+        Dim strLine As String
+        Dim sSplit() As String
+        While Not EOF(hIniIn)
+            strLine = LineInput(hIniIn)
+            If strLine.Length > 0 Then
+                sSplit = Split(strLine, ":")
+                ' Every KEY line, in any case, and every blank line is dropped, so the file ends
+                ' with exactly one KEY line.
+                If UCase(sSplit(0)) <> "KEY" Then
+                    PrintLine(hIniOut, strLine)
+                End If
+            End If
+        End While
+        strLine = "KEY:" & MyKaijoKey
+        PrintLine(hIniOut, strLine)
+        FileClose(hIniIn)
+        FileClose(hIniOut)
     End Sub
     '<-- (ADD) 2004/04/01
 

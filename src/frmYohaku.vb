@@ -28,6 +28,38 @@ Public Class frmYohaku
     End Sub
 
     Private Sub SaveIni()
+        Dim sLine As String
+        Dim sParam() As String
+
+        'ファイルコピー
+        FileCopy(Application.StartupPath & "\pc.ini", Application.StartupPath & "\pc.ini.bak")
+        ' pc.ini has just been copied over pc.ini.bak, which is then read while pc.ini is
+        ' rewritten. The output FreeFile is taken after the input is open, or both would get the
+        ' same number.
+        Dim FNo1 As Integer = FreeFile()
+        FileOpen(FNo1, Application.StartupPath & "\pc.ini.bak", OpenMode.Input)
+        Dim tNo As Integer = FreeFile()
+        FileOpen(tNo, Application.StartupPath & "\pc.ini", OpenMode.Output)
+
+        Do While Not EOF(FNo1)
+            sLine = LineInput(FNo1)
+
+            '１文字もない行
+            If sLine.Length > 0 Then
+
+                sParam = Split(sLine, ":")
+
+                ' UCase ignores case, so the "Margin" lines written below are dropped on the next
+                ' save. Empty lines are dropped too.
+                Select Case UCase(sParam(0))
+                    Case "MARGIN"
+                        '書き込まない
+                    Case Else
+                        '入力ファイルに書く
+                        PrintLine(tNo, sLine)
+                End Select
+            End If
+        Loop
 
         ' MG is updated before the file is written, so ChangeCheck returns False afterwards and
         ' closing after Save does not ask again.
@@ -41,11 +73,15 @@ Public Class frmYohaku
         MG(2, 4) = CStr(yokoRight.Value)
 
         ' 1 is portrait and 2 is landscape, ordered top, bottom, left, right as in MG, e.g.
-        ' "Margin:1,10,10,5,5". The key is matched in any case, so these lines replace every
-        ' Margin line on the next save.
-        Call RewriteIni("MARGIN", _
-            "Margin:1," & tateTop.Value & "," & tateBottom.Value & "," & tateLeft.Value & "," & tateRight.Value, _
-            "Margin:2," & yokoTop.Value & "," & yokoBottom.Value & "," & yokoLeft.Value & "," & yokoRight.Value)
+        ' "Margin:1,10,10,5,5".
+        sLine = "Margin:1," & tateTop.Value & "," & tateBottom.Value & "," & tateLeft.Value & "," & tateRight.Value
+        PrintLine(tNo, sLine)
+        sLine = "Margin:2," & yokoTop.Value & "," & yokoBottom.Value & "," & yokoLeft.Value & "," & yokoRight.Value
+        PrintLine(tNo, sLine)
+
+
+        FileClose(FNo1)
+        FileClose(tNo)
 
     End Sub
 

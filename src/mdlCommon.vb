@@ -151,38 +151,4 @@ Public Sub ReadMyData()
     End Try
 
 End Sub
-
-''' <summary>
-''' Rewrites pc.ini: every line whose key is sKey, in any case, and every empty line is dropped,
-''' and sLines are written after the rest.
-''' </summary>
-Public Sub RewriteIni(ByVal sKey As String, ByVal ParamArray sLines() As String)
-    Dim sLine As String
-
-    'ファイルコピー
-    ' The old file is copied first because the Output open below empties pc.ini; lines are then
-    ' read back from the .bak copy. The output FreeFile is taken after the input is open, or both
-    ' would get the same number.
-    FileCopy(Application.StartupPath & "\pc.ini", Application.StartupPath & "\pc.ini.bak")
-    Dim FNo1 As Integer = FreeFile()
-    FileOpen(FNo1, Application.StartupPath & "\pc.ini.bak", OpenMode.Input)
-    Dim tNo As Integer = FreeFile()
-    FileOpen(tNo, Application.StartupPath & "\pc.ini", OpenMode.Output)
-
-    Do While Not EOF(FNo1)
-        sLine = LineInput(FNo1)
-        If sLine.Length > 0 Then
-            If UCase(Split(sLine, ":")(0)) <> sKey Then
-                PrintLine(tNo, sLine)
-            End If
-        End If
-    Loop
-    For Each sLine In sLines
-        PrintLine(tNo, sLine)
-    Next
-
-    FileClose(FNo1)
-    FileClose(tNo)
-
-End Sub
 End Module
