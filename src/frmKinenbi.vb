@@ -103,6 +103,7 @@ Public Class frmKinenbi
             Exit Sub
         End If
         mList.Items.RemoveAt(i)
+        UFlg = True
     End Sub
 
     Private Sub mList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mList.SelectedIndexChanged
@@ -152,7 +153,7 @@ Public Class frmKinenbi
 
     Private Sub frmSchedule_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' Cancel sets CFlg, and saving clears UFlg, so the prompt appears only after an unsaved
-        ' add when the form is closed some other way.
+        ' add or delete when the form is closed some other way.
         If Not CFlg And UFlg Then
             Dim RC As DialogResult
             RC = MessageBox.Show("修正内容を保存しますか？", "", MessageBoxButtons.YesNo)

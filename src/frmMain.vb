@@ -416,13 +416,18 @@ Partial Public Class frmMain
     Private Sub PhotoFileSelect()
         Dim Ret As DialogResult
         Ret = OpenFileDialog1.ShowDialog
+        If Ret <> DialogResult.OK Then
+            Exit Sub
+        End If
         PicPath = OpenFileDialog1.FileName
         Call DrawPhoto()
     End Sub
 
     Private Sub DrawPhoto()
         Dim msgstr As String
+        Dim oldImage As Image
 
+        oldImage = picOrg.Image
         Try
             picOrg.Image = Image.FromFile(PicPath)
         Catch exp As Exception
@@ -435,6 +440,11 @@ Partial Public Class frmMain
         ' applied. These two values drive every aspect-ratio calculation here and in printing.
         OrgWidth = picOrg.Image.Width
         OrgHeight = picOrg.Image.Height
+        ' The image loaded before is let go, so it holds no memory and no file; so is picView's
+        ' below.
+        If Not oldImage Is Nothing Then
+            oldImage.Dispose()
+        End If
 
         picView.Visible = False
 
@@ -470,7 +480,11 @@ Partial Public Class frmMain
 
         ' A second image is loaded for the preview, so picOrg keeps the full-size original for
         ' printing. picView stretches its image to the reduced size.
+        oldImage = picView.Image
         picView.Image = Image.FromFile(PicPath)
+        If Not oldImage Is Nothing Then
+            oldImage.Dispose()
+        End If
         picView.Size = New Size(ViewWidth, ViewHeight)
 
         picView.Visible = True

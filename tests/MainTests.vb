@@ -66,10 +66,15 @@ Public Class MainTests
         Dim m As frmMain = ShowMain()
         Drop(m, Photo(400, 300, Color.Blue))
         Dim before As Integer = m.picView.Width
+        Dim loaded As Image() = {m.picOrg.Image, m.picView.Image}
         m.Size = New Size(m.Width + 300, m.Height + 200)
         Application.DoEvents()
         Assert.Greater(m.picView.Width, before)
         AssertFitted(m, 400, 300)
+        ' The images loaded before are let go.
+        For Each old As Image In loaded
+            Assert.Throws(Of ArgumentException)(Function() old.Width)
+        Next
     End Sub
 
     <Test()> Public Sub PreviewAndPrintNeedAPhotoThenPrintToThePrinter()

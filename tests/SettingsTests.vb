@@ -41,6 +41,16 @@ Public Class SettingsTests
         k.Close()
         Assert.AreEqual({"修正内容を保存しますか？"}, asked.Seen)
         Assert.AreEqual({"MemorialA:03,05,B"}, File.ReadAllLines(MyData))
+
+        ' Closing with an unsaved deletion asks too; Yes saves it.
+        k = New frmKinenbi
+        k.Show()
+        k.mList.SelectedIndex = 0
+        k.Button3.PerformClick()
+        asked = New Answer(DialogResult.Yes)
+        k.Close()
+        Assert.AreEqual({"修正内容を保存しますか？"}, asked.Seen)
+        Assert.IsEmpty(File.ReadAllLines(MyData))
     End Sub
 
     <Test()> Public Sub ColourIsChosenSavedAndReadBack()
