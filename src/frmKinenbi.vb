@@ -43,7 +43,6 @@ Public Class frmKinenbi
         UFlg = True
     End Sub
     Private Function GetMX() As String
-        Dim W As String
         Dim S As String
         Dim D As String
         ' Prefixing "0" pads to two digits: 3 gives "03", and 12 gives "012", trimmed to "12".
@@ -57,8 +56,7 @@ Public Class frmKinenbi
             S = S.Substring(1, 2)
         End If
         D = D & S & "日 " & mText.Text
-        W = D
-        Return W
+        Return D
     End Function
 
     Private Sub mMonth_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mMonth.Validated

@@ -533,8 +533,7 @@ Partial Public Class frmMain
 
     Private Sub PrintSetting()
         PrintDialog1.Document = PrintDocument1
-        Dim retVal As DialogResult
-        retVal = PrintDialog1.ShowDialog
+        PrintDialog1.ShowDialog()
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
